@@ -416,7 +416,7 @@ Public Class Form1
   End Sub
 
   '（■■■フォームクローズ）
-  Private Sub Form1_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+  Private Sub Form1_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
     ' The string constant is converted to the integer process exit code here.
     System.Environment.ExitCode = G_ExitCode
   End Sub
@@ -429,7 +429,7 @@ Public Class Form1
   End Function
 
   '***** 関数：DLL使用 CheckFileExtension *****
-  Private Function CheckFileExtension(ByVal A As String, ByVal B, ByVal C, ByVal D) As String
+  Private Function CheckFileExtension(ByVal A As String, ByVal B As Object, ByVal C As Object, ByVal D As Object) As String
     Dim MethodParams() As Object = {A, B, C, D}
     Return UseDLL("CheckFileExtension", MethodParams)
   End Function

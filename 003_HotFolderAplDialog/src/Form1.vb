@@ -189,7 +189,7 @@ Public Class Form1
     ''' Application.Exit in EndAfterOK and EndAfterCancel leads here. The string code is converted
     ''' implicitly to Integer for Environment.ExitCode.
     ''' </summary>
-    Private Sub Form1Closed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub Form1Closed(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' OK ボタン Click 時に設定し、                    「0」
         ' Error の時もこれを設定する。 -> Form1_Closed時点で「1」
         ' この値を Windows に返して呼び出し者に返る。

@@ -307,7 +307,7 @@ Public Class Form1
     '***********************************************************************************
     '  フォームが閉じられた時にスクリプトリザルトコードセット
     '***********************************************************************************
-    Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' The string "0" or "1" is converted to an Integer for the process exit code that the
         ' calling script reads.

@@ -57,7 +57,7 @@ Public Class Form1
     Private Sub Form1KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
 
         If e.KeyCode = Keys.Escape Then
-            ' Application.Exit still raises FormClosed, so Escape also writes the stop file.
+            ' Application.Exit still raises FormClosing, so Escape also writes the stop file.
             Application.Exit()
         End If
     End Sub
@@ -65,7 +65,7 @@ Public Class Form1
     '
     'Form Closed
     '
-    Private Sub Form1Closed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub Form1Closed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         If G_Stop = True Then
             Call CreateStopFile()

@@ -122,7 +122,7 @@ Public Class Form1
     End Sub
 
     'このプロセスが終了するときの処理
-    Private Sub Form1Closed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub Form1Closed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' This is the only place the process exit code is set. The string constant is converted to
         ' the integer exit code here.
         System.Environment.ExitCode = G_ExitCode
@@ -271,4 +271,20 @@ Namespace My
             End Get
         End Property
     End Class
+End Namespace
+
+Namespace My
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()> _
+    Friend Module MySettingsProperty
+
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")> _
+        Friend ReadOnly Property Settings() As Global.DialogForB2Box.My.MySettings
+            Get
+                Return Global.DialogForB2Box.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace

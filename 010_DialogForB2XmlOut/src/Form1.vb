@@ -179,7 +179,7 @@ Public Class Form1
 
     End Sub
     'フォームクローズ時のExitCodeを設定
-    Private Sub Form1Closed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub Form1Closed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The string code is converted to the integer the calling tool receives.
         Environment.ExitCode = G_ExitCode
     End Sub
