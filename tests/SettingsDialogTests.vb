@@ -1,3 +1,4 @@
+Imports System.IO
 Imports Xunit
 
 ''' <summary>The settings dialogs that read an INI file, show it and rewrite it on OK.</summary>
@@ -35,6 +36,13 @@ Public Class SettingsDialogTests
         Assert.Equal(0, ExitCode(Program))
         Assert.Equal({"[FolderInfo]", "InFolder=C:\入力", "OutFolder=C:\出力",
                       "[AplInfo]", "AutoStart=on", "AplFile=C:\apl.exe", "AutoStop=on"}, ReadIni(Ini))
+
+        Dim Saved = ReadIni(Ini)
+        Program = Start("HotFolderAplDialog", Ini)
+        Window("ホットフォルダ")
+        Keys("Escape")
+        Assert.Equal(1, ExitCode(Program))
+        Assert.Equal(Saved, ReadIni(Ini))
     End Sub
 
     <Fact>
@@ -47,6 +55,11 @@ Public Class SettingsDialogTests
         Press("OK")
         Assert.Equal(0, ExitCode(Program))
         Assert.Equal({"[BoxInfo]", "Use_name=on", "Box_name=箱A", "Box_number=3", "[PageInfo]", "Page_number=2"}, ReadIni(Ini))
+
+        Program = Start("DialogForB2Box", Ini)
+        Window("SelectB2Box")
+        Press("キャンセル")
+        Assert.Equal(1, ExitCode(Program))
     End Sub
 
     <Fact>
@@ -59,6 +72,69 @@ Public Class SettingsDialogTests
         Press("OK")
         Assert.Equal(0, ExitCode(Program))
         Assert.Equal({"[TextInfo]", "Body=on", "Box=off", "Table=on"}, ReadIni(Ini))
+
+        Program = Start("SetUpStructTextImport", Ini)
+        Window("B2StructText")
+        Press("キャンセル")
+        Assert.Equal(1, ExitCode(Program))
+    End Sub
+
+    <Fact>
+    Public Sub QUANOLORMVP_OK_writes_the_settings_and_cancel_exits_1()
+        Dim Folder As String = NewFolder()
+        Dim Job As String = WriteIni(Folder, "job.mvp", "")
+        Dim Setup As String = WriteIni(Folder, "job.mvs", "[面付け]", "bImps=0")
+        Dim Ini As String = WriteIni(Folder, "print.ini", "[FileInfo]", "PrinterSetUpFile=" & Setup, "[OutputInfo]", "OutputType=print",
+                                     "[RecordInfo]", "AllRecords=0", "StartRecord=3", "EndRecord=9")
+
+        Dim Program = Start("DialogforQUANOLORMVP", Ini, "MVP出力", Job)
+        Window("MVP出力")
+        Press("キャンセル")
+        Assert.Equal(1, ExitCode(Program))
+
+        Program = Start("DialogforQUANOLORMVP", Ini, "MVP出力", Job)
+        Window("MVP出力")
+        Press("OK")
+        Assert.Equal(0, ExitCode(Program))
+        Assert.Equal({"[FileInfo]", "PrinterSetUpFile=" & Setup, "ImpositionFile=", "[OutputInfo]", "OutputType=print",
+                      "[FolderInfo]", "OutputFolder=" & Folder, "[RecordInfo]", "AllRecords=0", "StartRecord=3", "EndRecord=9"}, ReadIni(Ini))
+    End Sub
+
+    <Fact>
+    Public Sub ImageVariable_OK_writes_the_para_file_and_cancel_exits_1()
+        Dim Folder As String = NewFolder()
+        Dim Para As String = WriteIni(Folder, "imgvar.para", "[SettingInfo]", "SettingName=設定1", "[RecordInfo]", "AllRecords=1")
+        Dim Inc As String = WriteIni(Folder, "imgvar.inc", "[DialogInfo]", "DialogTitle=イメージ", "[FileInfo]", "ParaFile=" & Para)
+
+        Dim Program = Start("DialogforQUANOLORMVPImageVariabl", Inc, Path.Combine(Folder, "imgvar.res"))
+        Window("イメージ")
+        Press("キャンセル")
+        Assert.Equal(1, ExitCode(Program))
+
+        Program = Start("DialogforQUANOLORMVPImageVariabl", Inc, Path.Combine(Folder, "imgvar.res"))
+        Window("イメージ")
+        Press("OK")
+        Assert.Equal(0, ExitCode(Program))
+        Assert.Equal({"[SettingInfo]", "SettingName=設定1", "[RecordInfo]", "AllRecords=1", "StartRecord=", "EndRecord="}, ReadIni(Para))
+    End Sub
+
+    <Fact>
+    Public Sub B2XmlOut_OK_writes_the_settings_and_cancel_exits_1()
+        Dim Folder As String = NewFolder()
+        Dim Ini As String = WriteIni(Folder, "xml.ini", "[SectionInfo]", "Section=第1章", "[DTDInfo]", "check=on", "Path=/tmp/a.dtd")
+        Dim Args() As String = {Ini, Path.Combine(Folder, "doc.b2"), Path.Combine(Folder, "list.sh"), Path.Combine(Folder, "list.txt")}
+
+        Dim Program = Start("DialogForB2XmlOut", Args)
+        Window("GetB2Section")
+        Press("キャンセル")
+        Assert.Equal(1, ExitCode(Program))
+
+        Program = Start("DialogForB2XmlOut", Args)
+        Window("GetB2Section")
+        Press("OK")
+        Assert.Equal(0, ExitCode(Program))
+        Assert.Equal({"[SectionInfo]", "Section=第1章", "[TableInfo1]", "check=off", "Path=", "[TableInfo2]", "check=off", "Path=",
+                      "[DTDInfo]", "check=on", "Path=/tmp/a.dtd", "[FilterInfo]", "check=off", "Path=", "[CodeInfo]", "Code=ANSI"}, ReadIni(Ini))
     End Sub
 
     <Fact>

@@ -15,6 +15,7 @@ Public Module Ui
     Public ReadOnly Sjis As Encoding = Encoding.GetEncoding(932)
     Public ReadOnly Root As String = FindRoot()
     Private LastProgram As Process
+    Private Errors As StringBuilder
 
     Private Function FindRoot() As String
         Dim Dir As String = AppDomain.CurrentDomain.BaseDirectory
@@ -34,7 +35,11 @@ Public Module Ui
         Next
         Info.UseShellExecute = False
         Info.EnvironmentVariables("MONO_IOMAP") = "all"
+        Info.RedirectStandardError = True
+        Errors = New StringBuilder()
         LastProgram = Process.Start(Info)
+        AddHandler LastProgram.ErrorDataReceived, Sub(Sender, E) Errors.AppendLine(E.Data)
+        LastProgram.BeginErrorReadLine()
         Return LastProgram
     End Function
 
@@ -48,7 +53,7 @@ Public Module Ui
             Next
             Thread.Sleep(500)
         Next
-        Assert.True(False, "no window " & Text)
+        Assert.True(False, "no window " & Text & If(LastProgram.HasExited, ", the program ended with " & LastProgram.ExitCode & ": " & Errors.ToString(), ""))
         Return ""
     End Function
 
