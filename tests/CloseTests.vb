@@ -10,10 +10,10 @@ Public Class CloseTests
         Dim Message As String = WriteIni(Folder, "message.txt", "処理中です")
         Dim StopFile As String = Path.Combine(Folder, "stop.txt")
 
-        Dim Program = Start("StopDialog", "停止確認", Message, StopFile)
+        Start("StopDialog", "停止確認", Message, StopFile)
         Window("停止確認")
         Keys("Escape")
-        ExitCode(Program)
+        ExitCode()
         Assert.Equal({"Stop"}, ReadIni(StopFile))
     End Sub
 
@@ -24,10 +24,10 @@ Public Class CloseTests
     Public Sub ThreeButtons_write_the_pressed_status(ByVal Button As String, ByVal Status As String)
         Dim StatusFile As String = Path.Combine(NewFolder(), "status.txt")
 
-        Dim Program = Start("ThreeButtons", StatusFile)
+        Start("ThreeButtons", StatusFile)
         Window("RunMultiQUANOLOR")
         Press(Button)
-        ExitCode(Program)
+        ExitCode()
         Assert.Equal({Status}, ReadIni(StatusFile))
     End Sub
 

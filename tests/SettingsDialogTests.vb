@@ -9,18 +9,18 @@ Public Class SettingsDialogTests
         Dim Folder As String = NewFolder()
         Dim Ini As String = WriteIni(Folder, "jpeg.ini", "[PageInfo]", "StartPage = 2", "EndPage=5", "[ImageInfo]", "Zoom=150", "Reso=300")
 
-        Dim Program = Start("DialogForMVPToJPEG", Ini, "JPEG出力")
+        Start("DialogForMVPToJPEG", Ini, "JPEG出力")
         Window("JPEG出力")
         Press("OK")
-        Assert.Equal(0, ExitCode(Program))
+        Assert.Equal(0, ExitCode())
         Assert.Equal({"[PageInfo]", "StartPage=2", "EndPage=5", "[RecordInfo]", "StartRecord=", "EndRecord=",
                       "[ImageInfo]", "Top=", "Left=", "Bottom=", "Right=", "Zoom=150", "CompRate=", "Reso=300"}, ReadIni(Ini))
 
         WriteIni(Folder, "jpeg.ini", "[PageInfo]", "StartPage = 3")
-        Program = Start("DialogForMVPToJPEG", Ini, "JPEG出力")
+        Start("DialogForMVPToJPEG", Ini, "JPEG出力")
         Window("JPEG出力")
         Keys("Return")
-        Assert.Equal(0, ExitCode(Program))
+        Assert.Equal(0, ExitCode())
         Assert.Equal("StartPage=3", ReadIni(Ini)(1))
     End Sub
 
@@ -30,18 +30,18 @@ Public Class SettingsDialogTests
         Dim Ini As String = WriteIni(Folder, "hot.ini", "; comment", "[FolderInfo]", "InFolder=C:\入力", "OutFolder = C:\出力",
                                      "[AplInfo]", "AutoStart=on", "AplFile=C:\apl.exe", "AutoStop=on", "[Other]", "Key=x")
 
-        Dim Program = Start("HotFolderAplDialog", Ini)
+        Start("HotFolderAplDialog", Ini)
         Window("ホットフォルダ")
         Press("OK")
-        Assert.Equal(0, ExitCode(Program))
+        Assert.Equal(0, ExitCode())
         Assert.Equal({"[FolderInfo]", "InFolder=C:\入力", "OutFolder=C:\出力",
                       "[AplInfo]", "AutoStart=on", "AplFile=C:\apl.exe", "AutoStop=on"}, ReadIni(Ini))
 
         Dim Saved = ReadIni(Ini)
-        Program = Start("HotFolderAplDialog", Ini)
+        Start("HotFolderAplDialog", Ini)
         Window("ホットフォルダ")
         Keys("Escape")
-        Assert.Equal(1, ExitCode(Program))
+        Assert.Equal(1, ExitCode())
         Assert.Equal(Saved, ReadIni(Ini))
     End Sub
 
@@ -50,16 +50,16 @@ Public Class SettingsDialogTests
         Dim Folder As String = NewFolder()
         Dim Ini As String = WriteIni(Folder, "box.ini", "[BoxInfo]", "Use_name=on", "Box_name=箱A", "Box_number=3", "[PageInfo]", "Page_number=2")
 
-        Dim Program = Start("DialogForB2Box", Ini)
+        Start("DialogForB2Box", Ini)
         Window("SelectB2Box")
         Press("OK")
-        Assert.Equal(0, ExitCode(Program))
+        Assert.Equal(0, ExitCode())
         Assert.Equal({"[BoxInfo]", "Use_name=on", "Box_name=箱A", "Box_number=3", "[PageInfo]", "Page_number=2"}, ReadIni(Ini))
 
-        Program = Start("DialogForB2Box", Ini)
+        Start("DialogForB2Box", Ini)
         Window("SelectB2Box")
         Press("キャンセル")
-        Assert.Equal(1, ExitCode(Program))
+        Assert.Equal(1, ExitCode())
     End Sub
 
     <Fact>
@@ -67,16 +67,16 @@ Public Class SettingsDialogTests
         Dim Folder As String = NewFolder()
         Dim Ini As String = WriteIni(Folder, "text.ini", "[TextInfo]", "Body=on", "Box=off", "Table=on")
 
-        Dim Program = Start("SetUpStructTextImport", Ini)
+        Start("SetUpStructTextImport", Ini)
         Window("B2StructText")
         Press("OK")
-        Assert.Equal(0, ExitCode(Program))
+        Assert.Equal(0, ExitCode())
         Assert.Equal({"[TextInfo]", "Body=on", "Box=off", "Table=on"}, ReadIni(Ini))
 
-        Program = Start("SetUpStructTextImport", Ini)
+        Start("SetUpStructTextImport", Ini)
         Window("B2StructText")
         Press("キャンセル")
-        Assert.Equal(1, ExitCode(Program))
+        Assert.Equal(1, ExitCode())
     End Sub
 
     <Fact>
@@ -87,15 +87,15 @@ Public Class SettingsDialogTests
         Dim Ini As String = WriteIni(Folder, "print.ini", "[FileInfo]", "PrinterSetUpFile=" & Setup, "[OutputInfo]", "OutputType=print",
                                      "[RecordInfo]", "AllRecords=0", "StartRecord=3", "EndRecord=9")
 
-        Dim Program = Start("DialogforQUANOLORMVP", Ini, "MVP出力", Job)
+        Start("DialogforQUANOLORMVP", Ini, "MVP出力", Job)
         Window("MVP出力")
         Press("キャンセル")
-        Assert.Equal(1, ExitCode(Program))
+        Assert.Equal(1, ExitCode())
 
-        Program = Start("DialogforQUANOLORMVP", Ini, "MVP出力", Job)
+        Start("DialogforQUANOLORMVP", Ini, "MVP出力", Job)
         Window("MVP出力")
         Press("OK")
-        Assert.Equal(0, ExitCode(Program))
+        Assert.Equal(0, ExitCode())
         Assert.Equal({"[FileInfo]", "PrinterSetUpFile=" & Setup, "ImpositionFile=", "[OutputInfo]", "OutputType=print",
                       "[FolderInfo]", "OutputFolder=" & Folder, "[RecordInfo]", "AllRecords=0", "StartRecord=3", "EndRecord=9"}, ReadIni(Ini))
     End Sub
@@ -106,15 +106,15 @@ Public Class SettingsDialogTests
         Dim Para As String = WriteIni(Folder, "imgvar.para", "[SettingInfo]", "SettingName=設定1", "[RecordInfo]", "AllRecords=1")
         Dim Inc As String = WriteIni(Folder, "imgvar.inc", "[DialogInfo]", "DialogTitle=イメージ", "[FileInfo]", "ParaFile=" & Para)
 
-        Dim Program = Start("DialogforQUANOLORMVPImageVariabl", Inc, Path.Combine(Folder, "imgvar.res"))
+        Start("DialogforQUANOLORMVPImageVariabl", Inc, Path.Combine(Folder, "imgvar.res"))
         Window("イメージ")
         Press("キャンセル")
-        Assert.Equal(1, ExitCode(Program))
+        Assert.Equal(1, ExitCode())
 
-        Program = Start("DialogforQUANOLORMVPImageVariabl", Inc, Path.Combine(Folder, "imgvar.res"))
+        Start("DialogforQUANOLORMVPImageVariabl", Inc, Path.Combine(Folder, "imgvar.res"))
         Window("イメージ")
         Press("OK")
-        Assert.Equal(0, ExitCode(Program))
+        Assert.Equal(0, ExitCode())
         Assert.Equal({"[SettingInfo]", "SettingName=設定1", "[RecordInfo]", "AllRecords=1", "StartRecord=", "EndRecord="}, ReadIni(Para))
     End Sub
 
@@ -124,25 +124,25 @@ Public Class SettingsDialogTests
         Dim Ini As String = WriteIni(Folder, "xml.ini", "[SectionInfo]", "Section=第1章", "[DTDInfo]", "check=on", "Path=/tmp/a.dtd")
         Dim Args() As String = {Ini, Path.Combine(Folder, "doc.b2"), Path.Combine(Folder, "list.sh"), Path.Combine(Folder, "list.txt")}
 
-        Dim Program = Start("DialogForB2XmlOut", Args)
+        Start("DialogForB2XmlOut", Args)
         Window("GetB2Section")
         Press("キャンセル")
-        Assert.Equal(1, ExitCode(Program))
+        Assert.Equal(1, ExitCode())
 
-        Program = Start("DialogForB2XmlOut", Args)
+        Start("DialogForB2XmlOut", Args)
         Window("GetB2Section")
         Press("OK")
-        Assert.Equal(0, ExitCode(Program))
+        Assert.Equal(0, ExitCode())
         Assert.Equal({"[SectionInfo]", "Section=第1章", "[TableInfo1]", "check=off", "Path=", "[TableInfo2]", "check=off", "Path=",
                       "[DTDInfo]", "check=on", "Path=/tmp/a.dtd", "[FilterInfo]", "check=off", "Path=", "[CodeInfo]", "Code=ANSI"}, ReadIni(Ini))
     End Sub
 
     <Fact>
     Public Sub Missing_argument_is_reported_and_nothing_runs()
-        Dim Program = Start("HotFolderAplDialog")
+        Start("HotFolderAplDialog")
         Window("HotFolderAplDialog")
         Keys("Return")
-        Assert.Equal(1, ExitCode(Program))
+        Assert.Equal(1, ExitCode())
     End Sub
 
 End Class

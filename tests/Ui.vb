@@ -16,6 +16,8 @@ Public Module Ui
     Public ReadOnly Root As String = FindRoot()
     Private LastProgram As Process
     Private Errors As StringBuilder
+    Private LastInfo As ProcessStartInfo
+    Private LastWindow As String
 
     Private Function FindRoot() As String
         Dim Dir As String = AppDomain.CurrentDomain.BaseDirectory
@@ -26,7 +28,7 @@ Public Module Ui
     End Function
 
     ''' <summary>Starts a part, ending the one a failed test left running first.</summary>
-    Public Function Start(ByVal Part As String, ByVal ParamArray Args() As String) As Process
+    Public Sub Start(ByVal Part As String, ByVal ParamArray Args() As String)
         If LastProgram IsNot Nothing AndAlso Not LastProgram.HasExited Then LastProgram.Kill()
         Dim Info As New ProcessStartInfo("mono")
         Info.Arguments = """" & Path.Combine(Root, "out", "bin", Part, Part & ".exe") & """"
@@ -36,34 +38,41 @@ Public Module Ui
         Info.UseShellExecute = False
         Info.EnvironmentVariables("MONO_IOMAP") = "all"
         Info.RedirectStandardError = True
+        LastInfo = Info
+        Launch()
+    End Sub
+
+    Private Sub Launch()
         Errors = New StringBuilder()
-        LastProgram = Process.Start(Info)
+        LastProgram = Process.Start(LastInfo)
         AddHandler LastProgram.ErrorDataReceived, Sub(Sender, E) Errors.AppendLine(E.Data)
         LastProgram.BeginErrorReadLine()
-        Return LastProgram
-    End Function
+    End Sub
 
     ''' <summary>Waits up to 20 s for a visible window whose text starts with Text.</summary>
     Public Function Find(ByVal Text As String, Optional ByVal Exact As Boolean = True) As String
         For Attempt As Integer = 1 To 40
-            Dim Ids() As String = Xdotool("search --onlyvisible --name """"").Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
-            Dim Names() As String = Xdotool("search --onlyvisible --name """" getwindowname %@").Split({ControlChars.Lf})
-            For i As Integer = 0 To Math.Min(Ids.Length, Names.Length) - 1
-                If Names(i) = Text OrElse (Not Exact AndAlso Names(i).StartsWith(Text)) Then Return Ids(i)
+            ' One line a window: its id, a tab, and its name with line breaks made spaces.
+            For Each Line As String In Shell("for w in $(xdotool search --onlyvisible --name ''); do printf '%s\t' $w; xdotool getwindowname $w | tr '\n' ' '; echo; done").Split(ControlChars.Lf)
+                Dim Fields() As String = Line.Split({ControlChars.Tab}, 2)
+                If Fields.Length < 2 Then Continue For
+                Dim Name As String = Fields(1).Substring(0, Math.Max(0, Fields(1).Length - 1))
+                If Name = Text OrElse (Not Exact AndAlso Name.StartsWith(Text)) Then Return Fields(0)
             Next
             Thread.Sleep(500)
+            ' Now and then Mono cannot open the display right after another client closed it;
+            ' a user would start the program again.
+            If LastProgram.HasExited AndAlso Errors.ToString().Contains("Could not open display") Then Launch()
         Next
         Assert.True(False, "no window " & Text & If(LastProgram.HasExited, ", the program ended with " & LastProgram.ExitCode & ": " & Errors.ToString(), ""))
         Return ""
     End Function
 
-    ''' <summary>Waits for the form whose title starts with Title and gives it the keyboard.</summary>
+    ''' <summary>Waits for the form whose title starts with Title; Keys and TypeText go to it.</summary>
     Public Function Window(ByVal Title As String) As String
-        Dim Found As String = Find(Title, False)
+        LastWindow = Find(Title, False)
         Thread.Sleep(700)
-        Xdotool("windowfocus " & Found)
-        Thread.Sleep(300)
-        Return Found
+        Return LastWindow
     End Function
 
     ''' <summary>Clicks the visible control whose text is Text.</summary>
@@ -74,27 +83,32 @@ Public Module Ui
 
     Public Sub Keys(ByVal ParamArray Names() As String)
         For Each Name As String In Names
-            Xdotool("key " & Name)
+            Xdotool("windowfocus " & LastWindow & " key " & Name)
             Thread.Sleep(300)
         Next
     End Sub
 
     Public Sub TypeText(ByVal Text As String)
-        Xdotool("type --delay 50 """ & Text & """")
+        Xdotool("windowfocus " & LastWindow & " type --delay 50 """ & Text & """")
         Thread.Sleep(300)
     End Sub
 
-    ''' <summary>Waits for the program to end and returns its exit code.</summary>
-    Public Function ExitCode(ByVal Program As Process) As Integer
-        If Not Program.WaitForExit(20000) Then
-            Program.Kill()
+    ''' <summary>Waits for the program last started to end and returns its exit code.</summary>
+    Public Function ExitCode() As Integer
+        If Not LastProgram.WaitForExit(20000) Then
+            LastProgram.Kill()
             Assert.True(False, "the program did not end")
         End If
-        Return Program.ExitCode
+        Return LastProgram.ExitCode
     End Function
 
     Public Function Xdotool(ByVal Args As String) As String
-        Dim Info As New ProcessStartInfo("timeout", "20 xdotool " & Args)
+        Return Shell("timeout 20 xdotool " & Args)
+    End Function
+
+    Public Function Shell(ByVal Command As String) As String
+        Dim Info As New ProcessStartInfo("sh", "-c 'eval ""$UI_COMMAND""'")
+        Info.EnvironmentVariables("UI_COMMAND") = Command
         Info.UseShellExecute = False
         Info.RedirectStandardOutput = True
         Info.StandardOutputEncoding = Encoding.UTF8
