@@ -102,6 +102,13 @@ Public Module Ui
         Return LastProgram.ExitCode
     End Function
 
+    ''' <summary>Whether the program last started ends within Milliseconds; it is ended if not.</summary>
+    Public Function EndedWithin(ByVal Milliseconds As Integer) As Boolean
+        If LastProgram.WaitForExit(Milliseconds) Then Return True
+        LastProgram.Kill()
+        Return False
+    End Function
+
     Public Function Xdotool(ByVal Args As String) As String
         Return Shell("timeout 20 xdotool " & Args)
     End Function

@@ -1,6 +1,6 @@
 Public Class Form1
 
-    Private Sub FormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         On Error Resume Next
 
         Dim arg() As String
@@ -30,7 +30,7 @@ Public Class Form1
                 RichTextBoxLog.ScrollToCaret()
                 My.Computer.FileSystem.DeleteFile(LogFile)
             End If
-            ' Load never returns, so this pumps the message loop; without it the window would not
+            ' This handler never returns, so this pumps the message loop; without it the window would not
             ' paint or respond.
             Application.DoEvents()
             System.Threading.Thread.Sleep(500)
