@@ -37,6 +37,7 @@ Public Module Ui
         Next
         Info.UseShellExecute = False
         Info.EnvironmentVariables("MONO_IOMAP") = "all"
+        Info.EnvironmentVariables("PATH") = Path.Combine(Root, "stubs") & ":" & Environment.GetEnvironmentVariable("PATH")
         Info.RedirectStandardError = True
         LastInfo = Info
         Launch()
@@ -50,14 +51,18 @@ Public Module Ui
     End Sub
 
     ''' <summary>Waits up to 20 s for a visible window whose text starts with Text.</summary>
-    Public Function Find(ByVal Text As String, Optional ByVal Exact As Boolean = True) As String
+    Public Function Find(ByVal Text As String, Optional ByVal Exact As Boolean = True, Optional ByVal Nth As Integer = 1) As String
         For Attempt As Integer = 1 To 40
+            Dim Seen As Integer = 0
             ' One line a window: its id, a tab, and its name with line breaks made spaces.
             For Each Line As String In Shell("for w in $(xdotool search --onlyvisible --name ''); do printf '%s\t' $w; xdotool getwindowname $w | tr '\n' ' '; echo; done").Split(ControlChars.Lf)
                 Dim Fields() As String = Line.Split({ControlChars.Tab}, 2)
                 If Fields.Length < 2 Then Continue For
                 Dim Name As String = Fields(1).Substring(0, Math.Max(0, Fields(1).Length - 1))
-                If Name = Text OrElse (Not Exact AndAlso Name.StartsWith(Text)) Then Return Fields(0)
+                If Name = Text OrElse (Not Exact AndAlso Name.StartsWith(Text)) Then
+                    Seen += 1
+                    If Seen = Nth Then Return Fields(0)
+                End If
             Next
             Thread.Sleep(500)
             ' Now and then Mono cannot open the display right after another client closed it;
@@ -75,9 +80,9 @@ Public Module Ui
         Return LastWindow
     End Function
 
-    ''' <summary>Clicks the visible control whose text is Text.</summary>
-    Public Sub Press(ByVal Text As String)
-        Xdotool("mousemove --window " & Find(Text) & " 8 8 click 1")
+    ''' <summary>Clicks the Nth visible control whose text is Text.</summary>
+    Public Sub Press(ByVal Text As String, Optional ByVal Nth As Integer = 1)
+        Xdotool("mousemove --window " & Find(Text, True, Nth) & " 8 8 click 1")
         Thread.Sleep(500)
     End Sub
 
