@@ -67,9 +67,9 @@ Public Module Ui
             Thread.Sleep(500)
             ' Now and then Mono cannot open the display right after another client closed it;
             ' a user would start the program again.
-            If LastProgram.HasExited AndAlso Errors.ToString().Contains("Could not open display") Then Launch()
+            If LastProgram IsNot Nothing AndAlso LastProgram.HasExited AndAlso Errors.ToString().Contains("Could not open display") Then Launch()
         Next
-        Assert.True(False, "no window " & Text & If(LastProgram.HasExited, ", the program ended with " & LastProgram.ExitCode & ": " & Errors.ToString(), ""))
+        Assert.True(False, "no window " & Text & If(LastProgram IsNot Nothing AndAlso LastProgram.HasExited, ", the program ended with " & LastProgram.ExitCode & ": " & Errors.ToString(), ""))
         Return ""
     End Function
 
