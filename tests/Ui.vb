@@ -50,7 +50,7 @@ Public Module Ui
         LastProgram.BeginErrorReadLine()
     End Sub
 
-    ''' <summary>Waits up to 20 s for a visible window whose text starts with Text.</summary>
+    ''' <summary>Waits up to 20 s for the Nth visible window whose text is Text (starts with it, unless Exact).</summary>
     Public Function Find(ByVal Text As String, Optional ByVal Exact As Boolean = True, Optional ByVal Nth As Integer = 1) As String
         For Attempt As Integer = 1 To 40
             Dim Seen As Integer = 0
