@@ -74,11 +74,10 @@ Public Module Ui
     End Function
 
     ''' <summary>Waits for the form whose title starts with Title; Keys and TypeText go to it.</summary>
-    Public Function Window(ByVal Title As String) As String
+    Public Sub Window(ByVal Title As String)
         LastWindow = Find(Title, False)
         Thread.Sleep(700)
-        Return LastWindow
-    End Function
+    End Sub
 
     ''' <summary>Clicks the Nth visible control whose text is Text.</summary>
     Public Sub Press(ByVal Text As String, Optional ByVal Nth As Integer = 1)
