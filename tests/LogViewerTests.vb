@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Threading
 Imports Xunit
 
-''' <summary>005: the log viewer shows its window and consumes each log file written.</summary>
+''' <summary>005: the log viewer shows its window and consumes each log file written; without its arguments it says so and ends.</summary>
 Public Class LogViewerTests
 
     <Fact>
@@ -22,6 +22,17 @@ Public Class LogViewerTests
         Next
         Assert.NotEqual("", Find("ログ表示"))
         Assert.False(EndedWithin(1000))
+    End Sub
+
+    <Fact>
+    Public Sub Missing_argument_is_reported_and_the_viewer_ends()
+        Dim LogFile As String = WriteIni(NewFolder(), "run.log", "一行目")
+
+        Start("WindowsApplication1", LogFile, "1", "10")
+        Window("WindowsApplication1")
+        Press("OK")
+        Assert.True(EndedWithin(5000))
+        Assert.True(File.Exists(LogFile))
     End Sub
 
 End Class

@@ -12,7 +12,7 @@ Public Class Form1
 
         If UBound(arg) < 4 Then
             MsgBox("●●●エラー●●●引数にログファイルのフルパスを指定してください。")
-            Application.Exit()
+            End
         End If
 
         LogFile = arg(1)
