@@ -10,7 +10,7 @@ Public Class HostScriptTests
     ''' <summary>A list program as the caller gives one: writes its lines to the file in its second argument.</summary>
     Private Shared Function ListProgram(ByVal Folder As String, ByVal ParamArray Lines() As String) As String
         Dim Program As String = Path.Combine(Folder, "list.sh")
-        File.WriteAllText(Program, "printf '%s\n' " & String.Join(" ", Lines) & " | iconv -t CP932 > ""$2""" & vbLf)
+        File.WriteAllText(Program, "printf '%s\n' " & String.Join(" ", Lines) & " | iconv -f UTF-8 -t CP932 > ""$2""" & vbLf)
         Return Program
     End Function
 
