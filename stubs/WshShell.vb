@@ -31,7 +31,7 @@ Public Class WshShell
 
         Dim Info As New System.Diagnostics.ProcessStartInfo(Words(0))
         For i As Integer = 1 To Words.Count - 1
-            Info.Arguments &= " """ & Words(i).Replace("\"c, "/"c).Replace("""", "\""") & """"
+            Info.Arguments &= " """ & FileSystemObject.LocalPath(Words(i)).Replace("""", "\""") & """"
         Next
         Info.UseShellExecute = False
         Using Program As System.Diagnostics.Process = System.Diagnostics.Process.Start(Info)
