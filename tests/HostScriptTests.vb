@@ -45,6 +45,17 @@ Public Class HostScriptTests
         Press("OK")
         Assert.Equal(0, ExitCode())
         Assert.Equal("Section=第2章", ReadIni(Ini)(1))
+
+        ' A list program that finds no section leaves an empty list file: only 全て is offered.
+        File.Delete(Ini)
+        Dim EmptyList As String = Path.Combine(Folder, "empty.sh")
+        File.WriteAllText(EmptyList, ": > ""$2""" & vbLf)
+        Start("DialogForB2XmlOut", Ini, B2, EmptyList, Path.Combine(Folder, "list.txt"))
+        Window("GetB2Section")
+        Press("取込")
+        Press("OK")
+        Assert.Equal(0, ExitCode())
+        Assert.Equal("Section=全て", ReadIni(Ini)(1))
     End Sub
 
     <Fact>

@@ -158,24 +158,27 @@ Public Class Form1
         '項目を追加してゆく
 
         '読み込み
-        Dim reader As New System.IO.StreamReader(G_B2SectionListFilePath, System.Text.Encoding.GetEncoding(932))
+        Using reader As New System.IO.StreamReader(G_B2SectionListFilePath, System.Text.Encoding.GetEncoding(932))
 
-        strLine = reader.ReadLine()
+            strLine = reader.ReadLine()
 
-        '１行ずつ読み込む。最後の行まで読み込んだらループを停止する
-        CBSection.Items.Add("全て")
-        ' "全て" becomes the choice only when no earlier section was saved.
-        If CBSection.Text = "" Then
-            CBSection.Text = "全て"
-        End If
+            '１行ずつ読み込む。最後の行まで読み込んだらループを停止する
+            ' A second import replaces the list of the first.
+            CBSection.Items.Clear()
+            CBSection.Items.Add("全て")
+            ' "全て" becomes the choice only when no earlier section was saved.
+            If CBSection.Text = "" Then
+                CBSection.Text = "全て"
+            End If
 
-        CBSection.Items.Add(strLine)
+            ' An empty list file has no first line.
+            If strLine IsNot Nothing Then CBSection.Items.Add(strLine)
 
-        While reader.EndOfStream = False
-            CBSection.Items.Add(reader.ReadLine())
-        End While
-        '閉じ
-        reader.Close()
+            While reader.EndOfStream = False
+                CBSection.Items.Add(reader.ReadLine())
+            End While
+            '閉じ
+        End Using
 
     End Sub
     'フォームクローズ時のExitCodeを設定
