@@ -28,7 +28,6 @@ Public Class Form1
                 System.Threading.Thread.Sleep(500)
                 RichTextBoxLog.AppendText(GetLog(LogFile))
                 RichTextBoxLog.ScrollToCaret()
-                My.Computer.FileSystem.DeleteFile(LogFile)
             End If
             ' This handler never returns, so this pumps the message loop; without it the window would not
             ' paint or respond.
@@ -53,15 +52,17 @@ Public Class Form1
         Dim stReader As System.IO.StreamReader
 
         ' Up to 11 open attempts, 100 ms apart; if all fail, an empty string is returned and the
-        ' file is still deleted.
+        ' file is left for the next round.
         For Retry = 0 To 10
             ' Code page 932 is Shift_JIS.
-            stReader = New System.IO.StreamReader(File, System.Text.Encoding.GetEncoding(932))
+            ' Shared for delete but not for write, so the file is deleted before anything more is appended.
+            stReader = New System.IO.StreamReader(New System.IO.FileStream(File, System.IO.FileMode.Open, System.IO.FileAccess.Read, System.IO.FileShare.Read Or System.IO.FileShare.Delete), System.Text.Encoding.GetEncoding(932))
             If Err.Number = 0 Then
                 Do While Not stReader.EndOfStream
                     ' ReadLine strips line endings, so every line, including the last, gets CRLF.
                     FileStr = FileStr & stReader.ReadLine & ControlChars.CrLf
                 Loop
+                My.Computer.FileSystem.DeleteFile(File)
                 stReader.Close()
                 GetLog = FileStr
                 Exit Function
