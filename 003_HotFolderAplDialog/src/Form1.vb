@@ -132,9 +132,10 @@ Public Class Form1
         ' キャンセルボタンが押された時の共通処理
         Call EndAfterCancel()
     End Sub
-    Private Sub Form1KeyUp(sender As Object, e As KeyEventArgs) Handles MyBase.KeyUp
+    Private Sub Form1KeyUp(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         ' 1) リターンキーを　OK ボタンを押したことと同じ、
         ' 2) Esc キーで終了を選択されたときの処理
+        ' Key-down, because the key-up of an Enter or Esc that closed a browse dialog reaches this form.
         If e.KeyCode = Keys.Enter Then
             Call EndAfterOK()
             Return

@@ -257,7 +257,8 @@ Public Class Form1
         EndAfterCancel()
     End Sub
     'キー押下時
-    Private Sub Form1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
+    ' Key-down, because the key-up of an Enter or Escape that closed a file dialog reaches this form.
+    Private Sub Form1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
 
         If e.KeyCode = Keys.Enter Then
             EndAfterOK()
