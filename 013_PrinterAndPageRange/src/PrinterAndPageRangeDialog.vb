@@ -210,8 +210,8 @@ Public Class PrinterAndPageRangeDialog
 
     ''' <summary>
     ''' Ignores the first KeyUp after the invalid-printer box, whatever the key, and only clears the
-    ''' flag. The key release that closes that box would otherwise reach this form and run the OK
-    ''' check again at once.
+    ''' flag, unless Form1_KeyDown saw that key go down on this form. The key release that closes
+    ''' that box would otherwise reach this form and run the OK check again at once.
     ''' </summary>
     Private Sub Form1_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
         If JustAfterErrorDialog = False Then
@@ -223,6 +223,14 @@ Public Class PrinterAndPageRangeDialog
         Else
             JustAfterErrorDialog = False
         End If
+    End Sub
+
+    ''' <summary>
+    ''' A key that goes down on this form did not close the invalid-printer box, so its KeyUp counts,
+    ''' also after that box was closed with the mouse.
+    ''' </summary>
+    Private Sub Form1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+        JustAfterErrorDialog = False
     End Sub
 #End Region
 

@@ -82,6 +82,12 @@ Public Class Form1
         End If
     End Sub
 
+    ' A key that goes down on this form did not close the error box, so its KeyUp counts, also
+    ' after that box was closed with the mouse.
+    Private Sub Form1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+        G_JustAfterErrorDialog = False
+    End Sub
+
     '---------------------------------------------------------------------------
     '  ＯＫボタン押下・Enterキー押下・Escapeキー押下の後処理
     '---------------------------------------------------------------------------
@@ -104,8 +110,8 @@ Public Class Form1
 
         If existPrinter = False Then
             MsgBox("●●●エラー●●●無効なプリンタ名です。")
-            ' Makes the next KeyUp be ignored, so the Enter that closes the error box does not
-            ' rerun this check at once.
+            ' Makes the next KeyUp be ignored unless its key goes down on this form, so the Enter
+            ' that closes the error box does not rerun this check at once.
             G_JustAfterErrorDialog = True
             Exit Sub
         End If
