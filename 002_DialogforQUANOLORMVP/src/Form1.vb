@@ -342,13 +342,13 @@ Public Class Form1
       End If
     End If
 
-    ' Existence is checked before the extension, so the append branch below applies only to an
-    ' existing file whose name has no extension.
+    ' A name without an extension gets it before its existence is checked.
+    If Me.TextBoxPrinterSetUpFile.Text <> "" And CreateObject("Scripting.FileSystemObject").GetExtensionName(Me.TextBoxPrinterSetUpFile.Text) = "" Then
+      Me.TextBoxPrinterSetUpFile.Text = Me.TextBoxPrinterSetUpFile.Text & "." & G_PrinterSetUpExtension
+    End If
     If Not My.Computer.FileSystem.FileExists(Me.TextBoxPrinterSetUpFile.Text) Then
       MsgBox("プリンタ設定ファイルが作成されていません。", MsgBoxStyle.SystemModal + MsgBoxStyle.Critical, Me.Text)
       Exit Sub
-    ElseIf CreateObject("Scripting.FileSystemObject").GetExtensionName(Me.TextBoxPrinterSetUpFile.Text) = "" Then
-      Me.TextBoxPrinterSetUpFile.Text = Me.TextBoxPrinterSetUpFile.Text & "." & G_PrinterSetUpExtension
     ElseIf CreateObject("Scripting.FileSystemObject").GetExtensionName(Me.TextBoxPrinterSetUpFile.Text) <> G_PrinterSetUpExtension Then
       MsgBox("プリンタ設定ファイルの拡張子は" & G_PrinterSetUpExtension & "です。", MsgBoxStyle.SystemModal + MsgBoxStyle.Critical, Me.Text)
       Exit Sub
@@ -358,11 +358,12 @@ Public Class Form1
     ' section. Otherwise its name is saved without checks.
     If Get_INI_String_2(Me.TextBoxPrinterSetUpFile.Text, "bImps", "面付け") = "1" Then
 
+      If Me.TextBoxImpositionFile.Text <> "" And CreateObject("Scripting.FileSystemObject").GetExtensionName(Me.TextBoxImpositionFile.Text) = "" Then
+        Me.TextBoxImpositionFile.Text = Me.TextBoxImpositionFile.Text & "." & G_ImpositonExtension
+      End If
       If Me.TextBoxImpositionFile.Text = "" Or Not My.Computer.FileSystem.FileExists(Me.TextBoxImpositionFile.Text) Then
         MsgBox("面付設定ファイルが作成されていません。", MsgBoxStyle.SystemModal + MsgBoxStyle.Critical, Me.Text)
         Exit Sub
-      ElseIf CreateObject("Scripting.FileSystemObject").GetExtensionName(Me.TextBoxImpositionFile.Text) = "" Then
-        Me.TextBoxImpositionFile.Text = Me.TextBoxImpositionFile.Text & "." & G_ImpositonExtension
       ElseIf CreateObject("Scripting.FileSystemObject").GetExtensionName(Me.TextBoxImpositionFile.Text) <> G_ImpositonExtension Then
         MsgBox("面付設定ファイルの拡張子は" & G_ImpositonExtension & "です。", MsgBoxStyle.SystemModal + MsgBoxStyle.Critical, Me.Text)
         Exit Sub
