@@ -11,7 +11,7 @@ Public Class Form1
     ''' This starts at the cancel code, so closing the window, or failing before OK completes,
     ''' reports 1.
     ''' </summary>
-    Private G_ExitCode As String = "1"
+    Private G_ExitCode As String = ConstError
 
     '---------------------------------ループ----------------------------------
     'フォームロード
@@ -397,7 +397,7 @@ Public Class Form1
                                         t_ = t_ + 1
                                     Loop
                                     ' Leading spaces after "=" are skipped, but trailing ones are
-                                    ' kept. In the example, 15 - 6 - 2 + 1 = 8, which is
+                                    ' kept. For "Path = C:\a.tbl", 15 - 6 - 2 + 1 = 8, which is
                                     ' "C:\a.tbl".
                                     lenStr = lenStr - Retu - t_ + 1
                                     'ヘンスウ
