@@ -133,76 +133,75 @@ Public Class Form1
         Dim TempString As String
         Dim WorkString As String = ""
         Dim TempWord As String
-        Dim TempCount As Integer
+        Dim CategoryFound As Integer
 
         If My.Computer.FileSystem.FileExists(FilePath) = False Then
             Get_INI_String_2 = ""
             Exit Function
         End If
 
-        TempCount = 0
+        CategoryFound = 0
         Dim FileReader As New System.IO.StreamReader(FilePath, System.Text.Encoding.GetEncoding(932))
 
         Do While Not FileReader.EndOfStream
             TempString = FileReader.ReadLine
-            TempWord = CStr(Mid(TempString, 1, 1))
+            TempWord = Mid(TempString, 1, 1)
             ' Lines starting with any of these comment characters are skipped, even inside the
             ' section.
             If TempWord = ";" Or TempWord = "#" Or TempWord = "'" Or TempWord = "$" Or TempWord = "%" Or TempWord = "&" Then
             Else
                 If InStr(TempString, "[", CompareMethod.Binary) = 1 Then
-                    If TempCount = 0 Then
+                    If CategoryFound = 0 Then
                         ' The section matches only as "[CategoryWord]" with nothing between the
                         ' name and "]". For "[TextInfo]", the name starts at 2 and "]" is at 10,
                         ' and 10 - 2 = 8 = Len("TextInfo").
                         If InStr(TempString, CategoryWord, CompareMethod.Binary) <> 2 Then
                         ElseIf Len(CategoryWord) = InStr(TempString, "]", CompareMethod.Binary) - 2 Then
-                            TempCount = 1
+                            CategoryFound = 1
                         End If
                     Else
                         ' The next section header after the matching one ends the search.
-                        If TempCount = 1 Then
+                        If CategoryFound = 1 Then
                             Exit Do
                         End If
                     End If
                 Else
-                    If TempCount = 1 Then
+                    If CategoryFound = 1 Then
                         ' The key must start in column 1. Spaces before "=" are stepped over, so
                         ' "Body = on" also matches because the last non-space before "=" is at 4 =
                         ' Len("Body").
                         If InStr(TempString, KeyWord, CompareMethod.Binary) = 1 Then
-                            Dim KeyWordLastPosition As Integer
+                            Dim EqualPosition As Integer
                             Dim TempNum As Integer
                             Dim TempLen As Integer
-                            KeyWordLastPosition = InStr(TempString, "=", CompareMethod.Binary)  ' StringCheck Position for keyWord'
+                            EqualPosition = InStr(TempString, "=", CompareMethod.Binary)
                             ' Zero means the line has no "=" and is ignored.
-                            If KeyWordLastPosition Then
+                            If EqualPosition Then
                                 TempNum = 1
-Label00030:
-                                If 1 <= KeyWordLastPosition - TempNum Then
-                                    If Mid(TempString, KeyWordLastPosition - TempNum, 1) <> " " Then
+SkipSpacesBeforeEqual:
+                                If 1 <= EqualPosition - TempNum Then
+                                    If Mid(TempString, EqualPosition - TempNum, 1) <> " " Then
                                     Else
                                         TempNum = TempNum + 1
-                                        GoTo Label00030
+                                        GoTo SkipSpacesBeforeEqual
                                     End If
                                 End If
-                                'Second part'
-                                If Len(KeyWord) = KeyWordLastPosition - TempNum Then
+                                If Len(KeyWord) = EqualPosition - TempNum Then
                                     TempLen = Len(TempString)
                                     TempNum = 1
-Label00031:
-                                    If KeyWordLastPosition + TempNum <= TempLen Then
-                                        If Mid(TempString, KeyWordLastPosition + TempNum, 1) <> " " Then
+SkipSpacesAfterEqual:
+                                    If EqualPosition + TempNum <= TempLen Then
+                                        If Mid(TempString, EqualPosition + TempNum, 1) <> " " Then
                                         Else
                                             TempNum = TempNum + 1
-                                            GoTo Label00031
+                                            GoTo SkipSpacesAfterEqual
                                         End If
                                     End If
                                     ' This is the length of the value after skipping spaces past
                                     ' "=". For "Body = on", 9 - 6 - 2 + 1 = 2, which gives "on".
-                                    TempLen = TempLen - KeyWordLastPosition - TempNum + 1
+                                    TempLen = TempLen - EqualPosition - TempNum + 1
                                     If 0 < TempLen Then
-                                        WorkString = Mid(TempString, KeyWordLastPosition + TempNum, TempLen)
+                                        WorkString = Mid(TempString, EqualPosition + TempNum, TempLen)
                                     End If
                                     Exit Do
                                 End If
