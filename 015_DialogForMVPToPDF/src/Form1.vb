@@ -175,11 +175,11 @@ Public Class Form1
 
         ' Code page 932 must match the writer in WriteSetupFile, or non-ASCII printer names will
         ' not compare equal on the next load.
-        Dim cFWriter As New StreamReader(FilePath, Encoding.GetEncoding(932))
+        Dim cFReader As New StreamReader(FilePath, Encoding.GetEncoding(932))
 
-        While Not cFWriter.EndOfStream
+        While Not cFReader.EndOfStream
 
-            InputRec = cFWriter.ReadLine
+            InputRec = cFReader.ReadLine
 
             firstChar = Mid(InputRec, 1, 1)
 
@@ -259,7 +259,7 @@ CONTINUE_WHILE:
         End While
 
 STOP_WHILE:
-        cFWriter.Close()
+        cFReader.Close()
 
         Exit Function
 
