@@ -141,15 +141,15 @@ Public Class Form1
         Dim WshShell As Object
         Dim WshShellRunError As String
         ' Window style 0 runs the helper hidden.
-        Dim P As Integer = 0
+        Dim WindowStyle As Integer = 0
         ' True makes Run wait for the helper and return its exit code, so the list file is
         ' complete before it is read.
-        Dim B As Boolean = True
+        Dim WaitOnReturn As Boolean = True
 
         WshShell = CreateObject("WScript.Shell")
 
         ' Each path is quoted so paths containing spaces reach the script as single arguments.
-        WshShellRunError = WshShell.Run("Wscript """ & G_GetMVPImgVarProgPath & """ """ & G_MVPFilePath & """ """ & G_MVPImgVarListFilePath & """", P, B)
+        WshShellRunError = WshShell.Run("Wscript """ & G_GetMVPImgVarProgPath & """ """ & G_MVPFilePath & """ """ & G_MVPImgVarListFilePath & """", WindowStyle, WaitOnReturn)
 
         ' Run returns a number, which is converted to a string here and compared with "0".
         If WshShellRunError = ConstOK And My.Computer.FileSystem.FileExists(G_MVPImgVarListFilePath) Then

@@ -15,17 +15,17 @@ Public Class Form1
     '
     Private Sub Form1Loaded(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
-        Dim G_Arge() As String
-        G_Arge = Environment.GetCommandLineArgs
+        Dim Args() As String
+        Args = Environment.GetCommandLineArgs
 
         ' Element 0 is the executable path, so three arguments give UBound 3.
-        If UBound(G_Arge, 1) < 3 Then
+        If UBound(Args, 1) < 3 Then
             MsgBox("●●●エラー●●●引数が足りません。")
             Application.Exit()
         Else
-            Me.Text = G_Arge(1)
-            G_MessageFilePath = G_Arge(2)
-            G_StopFilePath = G_Arge(3)
+            Me.Text = Args(1)
+            G_MessageFilePath = Args(2)
+            G_StopFilePath = Args(3)
 
             GetMessageFromFile()
             ' Set only after the arguments are read, so exiting for missing arguments writes no

@@ -127,7 +127,7 @@ Public Class Form1
     End Sub
     '取込クリック時
     Private Sub BtnGetSectionClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnGetSection.Click
-        Dim G_WshShell As String   'WSHシェル
+        Dim WshShellRunError As String   'WSHシェルの戻り値
 
         ' This blocks a second import while the first is still running.
         If G_IsBusyGetSection = False Then
@@ -136,15 +136,15 @@ Public Class Form1
             Exit Sub
         End If
 
-        Dim I As Integer = 0
-        Dim B As Boolean = True
+        Dim WindowStyle As Integer = 0
+        Dim WaitOnReturn As Boolean = True
         ' Window style 0 hides the script, and True waits for it to finish, so Run returns the
         ' script's exit code. The script gets the B2 file and the list file path as quoted
         ' arguments.
-        G_WshShell = CreateObject("WScript.Shell").Run("Wscript """ & G_GetB2SectionProgPath & """ """ & G_B2FilePath & """ """ & G_B2SectionListFilePath & """", I, B)
+        WshShellRunError = CreateObject("WScript.Shell").Run("Wscript """ & G_GetB2SectionProgPath & """ """ & G_B2FilePath & """ """ & G_B2SectionListFilePath & """", WindowStyle, WaitOnReturn)
 
         'セクションリスト生成結果：正常終了、ファイル存在
-        If G_WshShell = ConstOK And My.Computer.FileSystem.FileExists(G_B2SectionListFilePath) Then
+        If WshShellRunError = ConstOK And My.Computer.FileSystem.FileExists(G_B2SectionListFilePath) Then
             GetB2SectionListFromFile()
             CBSection.Enabled = True
         End If

@@ -38,16 +38,16 @@ Public Class Form1
     ''' </summary>
     Private Sub Form1Loaded(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim G_ArrayArgs() As String = System.Environment.GetCommandLineArgs()
+        Dim ArrayArgs() As String = System.Environment.GetCommandLineArgs()
 
         ' Element 0 is this program's own path, so the status file path must be element 1; any
         ' further arguments are ignored.
-        If UBound(G_ArrayArgs) < 1 Then
+        If UBound(ArrayArgs) < 1 Then
             MsgBox("●●●エラー●●●引数にステータスファイルのフルパスを指定してください。")
             'アプリケーション終了
             Application.Exit()
         Else
-            G_FilePath = G_ArrayArgs(1)
+            G_FilePath = ArrayArgs(1)
         End If
 
     End Sub
