@@ -459,7 +459,6 @@ Public Class Form1
 
     Dim DllNamespace, DllClass, DllDir, DllFile As String
     Dim MethodInfo As System.Reflection.MethodInfo
-    Dim RetrunVal
 
     DllNamespace = "mcommon"
     DllClass = "MLib"
@@ -471,9 +470,7 @@ Public Class Form1
     End If
 
     MethodInfo = G_MCommonObject.GetType().GetMethod(MethodName)
-    RetrunVal = MethodInfo.Invoke(G_MCommonObject, MethodParams)
-
-    Return RetrunVal
+    Return MethodInfo.Invoke(G_MCommonObject, MethodParams)
 
   End Function
 

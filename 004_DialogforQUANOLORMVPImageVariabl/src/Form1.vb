@@ -367,13 +367,9 @@ Public Class Form1
         Dim m As System.Reflection.MethodInfo
         m = t.GetMethod(MethodName)
 
-        Dim Result As Object
-
         ' Parameters are passed in array order. The Object result is converted to String by each
         ' wrapper.
-        Result = m.Invoke(MLib, MethodParams)
-
-        Return Result
+        Return m.Invoke(MLib, MethodParams)
 
     End Function
 

@@ -213,7 +213,6 @@ Public Class MLib
     Public Function Get_INI_String_2(ByVal FilePath As String, _
                                      ByVal KeyWord As String, _
                                      ByVal CategoryWord As String) As String
-        Dim FilePathStr As String           'INIファイルのパス
         Dim get_str As String = ""          'KeyWordで指定した項目から取得される値
         Dim str As String                   '現在取り込んでいる行（先頭１文字）
         Dim CategoryFound As Integer        '0:未発見
@@ -221,15 +220,13 @@ Public Class MLib
         Dim K As Integer
         Dim StrLen1 As Integer
 
-        FilePathStr = FilePath
-
         'INIファイルは存在するか
-        If My.Computer.FileSystem.FileExists(FilePathStr) = False Then
+        If My.Computer.FileSystem.FileExists(FilePath) = False Then
             Get_INI_String_2 = ""
         Else
             CategoryFound = 0     'False
             ' Code page 932 is Shift-JIS.
-            Dim objFileReader As StreamReader = New StreamReader(FilePathStr, System.Text.Encoding.GetEncoding(932))
+            Dim objFileReader As StreamReader = New StreamReader(FilePath, System.Text.Encoding.GetEncoding(932))
             Do Until objFileReader.EndOfStream = True
                 Dim strLine As String = objFileReader.ReadLine()
 
