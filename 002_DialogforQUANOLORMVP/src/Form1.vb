@@ -101,7 +101,7 @@ Public Class Form1
   '（＊＊＊■■■面付設定ファイル参照　ＣＬＩＣＫ）
   Private Sub ButtonRefImpositionFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonRefImpositionFile.Click
 
-    Me.OpenFileDialogImposition.Filter = "MVP面付設定ファイル|*." & G_ImpositonExtension
+    Me.OpenFileDialogImposition.Filter = "MVP面付設定ファイル|*." & G_ImpositionExtension
     Me.OpenFileDialogImposition.FileName = Me.TextBoxImpositionFile.Text
     Me.OpenFileDialogImposition.InitialDirectory = CreateObject("Scripting.FileSystemObject").GetParentFolderName(Me.TextBoxImpositionFile.Text)
 
@@ -121,7 +121,7 @@ Public Class Form1
 
   '（＊＊＊■■■面付設定ファイル自動命名　ＣＬＩＣＫ）
   Private Sub ButtonAutoNameImpositionFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonAutoNameImpositionFile.Click
-    Call AutoNamingForThisDialog(G_ImpositonExtension)
+    Call AutoNamingForThisDialog(G_ImpositionExtension)
   End Sub
 
   '（＊＊＊■■■自動命名）
@@ -218,9 +218,9 @@ Public Class Form1
       MsgBox("面付設定ファイル名が設定されていません。" & vbCrLf & "面付けの有無に関わらず面付設定ファイル名は設定しておいてください。", MsgBoxStyle.SystemModal + MsgBoxStyle.Critical, Me.Text)
       Exit Sub
     ElseIf CreateObject("Scripting.FileSystemObject").GetExtensionName(Me.TextBoxImpositionFile.Text) = "" Then
-      Me.TextBoxImpositionFile.Text = Me.TextBoxImpositionFile.Text & "." & G_ImpositonExtension
-    ElseIf CreateObject("Scripting.FileSystemObject").GetExtensionName(Me.TextBoxImpositionFile.Text) <> G_ImpositonExtension Then
-      MsgBox("面付設定ファイルの拡張子は" & G_ImpositonExtension & "です。", MsgBoxStyle.SystemModal + MsgBoxStyle.Critical, Me.Text)
+      Me.TextBoxImpositionFile.Text = Me.TextBoxImpositionFile.Text & "." & G_ImpositionExtension
+    ElseIf CreateObject("Scripting.FileSystemObject").GetExtensionName(Me.TextBoxImpositionFile.Text) <> G_ImpositionExtension Then
+      MsgBox("面付設定ファイルの拡張子は" & G_ImpositionExtension & "です。", MsgBoxStyle.SystemModal + MsgBoxStyle.Critical, Me.Text)
       Exit Sub
     End If
 
@@ -359,13 +359,13 @@ Public Class Form1
     If Get_INI_String_2(Me.TextBoxPrinterSetUpFile.Text, "bImps", "面付け") = "1" Then
 
       If Me.TextBoxImpositionFile.Text <> "" And CreateObject("Scripting.FileSystemObject").GetExtensionName(Me.TextBoxImpositionFile.Text) = "" Then
-        Me.TextBoxImpositionFile.Text = Me.TextBoxImpositionFile.Text & "." & G_ImpositonExtension
+        Me.TextBoxImpositionFile.Text = Me.TextBoxImpositionFile.Text & "." & G_ImpositionExtension
       End If
       If Me.TextBoxImpositionFile.Text = "" Or Not My.Computer.FileSystem.FileExists(Me.TextBoxImpositionFile.Text) Then
         MsgBox("面付設定ファイルが作成されていません。", MsgBoxStyle.SystemModal + MsgBoxStyle.Critical, Me.Text)
         Exit Sub
-      ElseIf CreateObject("Scripting.FileSystemObject").GetExtensionName(Me.TextBoxImpositionFile.Text) <> G_ImpositonExtension Then
-        MsgBox("面付設定ファイルの拡張子は" & G_ImpositonExtension & "です。", MsgBoxStyle.SystemModal + MsgBoxStyle.Critical, Me.Text)
+      ElseIf CreateObject("Scripting.FileSystemObject").GetExtensionName(Me.TextBoxImpositionFile.Text) <> G_ImpositionExtension Then
+        MsgBox("面付設定ファイルの拡張子は" & G_ImpositionExtension & "です。", MsgBoxStyle.SystemModal + MsgBoxStyle.Critical, Me.Text)
         Exit Sub
       End If
 
@@ -484,7 +484,7 @@ Public Class Form1
   ''' designer's DefaultExt and label texts repeat them.
   ''' </summary>
   Private G_PrinterSetUpExtension As String = "mvs"
-  Private G_ImpositonExtension As String = "idp"
+  Private G_ImpositionExtension As String = "idp"
   Private G_MVPSetUpFile As String
   Private G_OutputType As String
 

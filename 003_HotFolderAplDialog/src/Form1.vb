@@ -228,7 +228,7 @@ Public Class Form1
             System.Text.Encoding.GetEncoding(932))
 
         Dim p As Integer
-        Dim koto As Integer
+        Dim k As Integer
         Dim eq_pos As Integer               ' = の位置
 
         Dim mark As String                  'Mid 文字列抽出関数での文字の置き場所
@@ -295,29 +295,29 @@ Public Class Form1
 
                             'Revise2
                             ' スペース飛ばし
-                            For koto = 1 To eq_pos - 1          'fo space skip '= ' is the biggest.
-                                If Mid(str, eq_pos - koto, 1) <> " " Then Exit For
+                            For k = 1 To eq_pos - 1          'fo space skip '= ' is the biggest.
+                                If Mid(str, eq_pos - k, 1) <> " " Then Exit For
                             Next
                             ' The line is taken only if the key reaches the "=" with nothing but
                             ' spaces between. For example, "InFolder =x" matches InFolder: eq_pos
                             ' is 10, the last non-space is at 8, and 10-2=8. "InFolderX=x" does
                             ' not match, and the scan goes on.
-                            If Len(KeyWord) <> (eq_pos - koto) Then
+                            If Len(KeyWord) <> (eq_pos - k) Then
                                 GoTo LOOPBACK     ' Skip other Key Word whose body is 
                                 '   not same with the key word we are focusing at.                        
                             End If
 
-                            For koto = 1 To (Len(str) - eq_pos)        ' = 以降の文字数サイズくり返し
-                                If Mid(str, eq_pos + koto, 1) <> " " Then Exit For
+                            For k = 1 To (Len(str) - eq_pos)        ' = 以降の文字数サイズくり返し
+                                If Mid(str, eq_pos + k, 1) <> " " Then Exit For
                                 'Revise 2) => single '-' to '+' is corrected 
                             Next
                             '   Mid(str,mark + k) <- end of the '= ' is the smallest. 
-                            p = Len(str) - eq_pos - koto + 1      '取り出す文字列の長さ（文字数）
+                            p = Len(str) - eq_pos - k + 1      '取り出す文字列の長さ（文字数）
 
-                            ' An empty or all-space value leaves koto one past the end, so p is 0.
+                            ' An empty or all-space value leaves k one past the end, so p is 0.
                             ' The key then reads as empty, and a later duplicate is not tried.
                             If p <= 0 Then GoTo COMMINOUT     'for safety
-                            SearchStr = Mid(str, eq_pos + koto, p)   'Mid 文字列抽出関数
+                            SearchStr = Mid(str, eq_pos + k, p)   'Mid 文字列抽出関数
 
                             ' The first matching key in the section wins, and later duplicates are
                             ' never read.

@@ -59,17 +59,17 @@ Public Class MLib
     End Function
 
     Public Function CheckFileExtension(ByVal IniFile As String, ByVal InputFilePath As String(), ByVal ParameterFilePath As String(), ByVal OutputFilePath As String()) As String
-        Dim NCNameWithoutExt As String
-        Dim CheckFileExtension_MoveErrMsg As String
+        Dim IniNameWithoutExt As String
+        Dim CheckFileExtension_ErrMsg As String
         Dim UB As Integer
-        Dim Xf As String
-        Dim Xf2 As String
+        Dim FileType As String
+        Dim FileTypeName As String
         Dim i As Integer
         Dim k As Integer
-        Dim Xms As String
+        Dim FilePath As String
 
         ' Only used to name the INI file in error messages.
-        NCNameWithoutExt = CreateObject("Scripting.FileSystemObject").GetBaseName(IniFile)
+        IniNameWithoutExt = CreateObject("Scripting.FileSystemObject").GetBaseName(IniFile)
 
         CheckFileExtension = "OK"
 
@@ -78,29 +78,29 @@ Public Class MLib
         For k = 1 To 3
             If k = 1 Then
                 UB = UBound(InputFilePath)
-                Xf = "input"
-                Xf2 = "入力"
+                FileType = "input"
+                FileTypeName = "入力"
             ElseIf k = 2 Then
                 UB = UBound(ParameterFilePath)
-                Xf = "parameter"
-                Xf2 = "パラメータ"
+                FileType = "parameter"
+                FileTypeName = "パラメータ"
             Else
                 UB = UBound(OutputFilePath)
-                Xf = "output"
-                Xf2 = "出力"
+                FileType = "output"
+                FileTypeName = "出力"
             End If
 
             For i = 0 To UB
                 If k = 1 Then
-                    Xms = InputFilePath(i)
+                    FilePath = InputFilePath(i)
                 ElseIf k = 2 Then
-                    Xms = ParameterFilePath(i)
+                    FilePath = ParameterFilePath(i)
                 Else
-                    Xms = OutputFilePath(i)
+                    FilePath = OutputFilePath(i)
                 End If
-                CheckFileExtension_MoveErrMsg = CheckFileExtensionSub1(Xms, Xf, IniFile, "「" & NCNameWithoutExt & "」の" & Xf2 & "ファイル")
-                If CheckFileExtension_MoveErrMsg <> "OK" Then
-                    CheckFileExtension = CheckFileExtension_MoveErrMsg
+                CheckFileExtension_ErrMsg = CheckFileExtensionSub1(FilePath, FileType, IniFile, "「" & IniNameWithoutExt & "」の" & FileTypeName & "ファイル")
+                If CheckFileExtension_ErrMsg <> "OK" Then
+                    CheckFileExtension = CheckFileExtension_ErrMsg
                     Exit Function
                 End If
             Next i

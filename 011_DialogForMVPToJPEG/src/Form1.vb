@@ -93,7 +93,7 @@ Public Class Form1
     Private Function Get_INI_String_2(ByVal FilePath As String, ByVal KeyWord As String, ByVal CategoryWord As String)
         'KeyWord の値を返す。該当キーワードが見つからない場合は空文字列を返す
         '
-        Dim StringA, ReturnStr, CahrX As String
+        Dim StringA, ReturnStr, CharX As String
         Dim SWA, i, j, N, M As Integer
         Dim SR As System.IO.StreamReader
         '
@@ -112,9 +112,9 @@ Public Class Form1
         Do Until SR.EndOfStream
             StringA = SR.ReadLine
             '
-            CahrX = Mid(StringA, 1, 1)              'コメントスキップ
+            CharX = Mid(StringA, 1, 1)              'コメントスキップ
             ' Only the first character is tested, so an indented comment line is not skipped.
-            If CahrX = ";" Or CahrX = "#" Or CahrX = "'" Or CahrX = "$" Or CahrX = "%" Or CahrX = "&" Then GoTo nextLoop
+            If CharX = ";" Or CharX = "#" Or CharX = "'" Or CharX = "$" Or CharX = "%" Or CharX = "&" Then GoTo nextLoop
             '
             If InStr(StringA, "[") = 1 Then         'カテゴリースキップ
                 If SWA = 0 Then                     'キーワードスキャンモード中でない場合：まだカテゴリが特定されていない場合
