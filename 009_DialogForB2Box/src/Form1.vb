@@ -133,8 +133,8 @@ Public Class Form1
     Private Function Get_INI_String_2(ByVal FilePath As String, ByVal KeyWord As String, ByVal CategoryWord As String)
         Dim db_Str_File_Get As String = ""
         Dim Start_Flg As Integer
-        Dim i, Ky1, Ky2 As Integer
-        Dim Stg1 As String
+        Dim i, EqualPos, StrLen As Integer
+        Dim FirstChar As String
 
         'ファイルのチェック
         If Not My.Computer.FileSystem.FileExists(FilePath) Then
@@ -152,10 +152,10 @@ Public Class Form1
             'ファイルを 1 行ずつ読み込む
             Dim stBuffer As String
             stBuffer = objReader.ReadLine()
-            Stg1 = Mid(stBuffer, 1, 1)
+            FirstChar = Mid(stBuffer, 1, 1)
 
             'コメント行なら次の行を見る
-            If Stg1 = ";" Or Stg1 = "#" Or Stg1 = "'" Or Stg1 = "$" Or Stg1 = "%" Or Stg1 = "&" Then
+            If FirstChar = ";" Or FirstChar = "#" Or FirstChar = "'" Or FirstChar = "$" Or FirstChar = "%" Or FirstChar = "&" Then
                 GoTo get_next
             End If
 
@@ -183,11 +183,11 @@ Public Class Form1
                 ' The key must start in column 1. Indented keys are never found.
                 If InStr(stBuffer, KeyWord) = 1 Then
 
-                    Ky1 = InStr(stBuffer, "=")
-                    If Ky1 <> 0 Then
+                    EqualPos = InStr(stBuffer, "=")
+                    If EqualPos <> 0 Then
                         i = 1
-                        While 1 <= Ky1 - i
-                            If Mid(stBuffer, Ky1 - i, 1) <> " " Then
+                        While 1 <= EqualPos - i
+                            If Mid(stBuffer, EqualPos - i, 1) <> " " Then
                                 Exit While
                             End If
                             i = i + 1
@@ -195,11 +195,11 @@ Public Class Form1
 
                         ' Spaces before "=" are skipped, and the rest must equal the key's length
                         ' exactly, so "Box_name2=x" does not match "Box_name".
-                        If Len(KeyWord) = Ky1 - i Then
-                            Ky2 = Len(stBuffer)
+                        If Len(KeyWord) = EqualPos - i Then
+                            StrLen = Len(stBuffer)
                             i = 1
-                            While Ky1 + i <= Ky2
-                                If Mid(stBuffer, Ky1 + i, 1) <> " " Then
+                            While EqualPos + i <= StrLen
+                                If Mid(stBuffer, EqualPos + i, 1) <> " " Then
                                     Exit While
                                 End If
                                 i = i + 1
@@ -208,9 +208,9 @@ Public Class Form1
                             ' Example: "Box_name = abc" has "=" at 10 and its value at 12 (i = 2),
                             ' so 14 - 10 - 2 + 1 = 3 and "abc" is returned. Trailing spaces in the
                             ' value are kept.
-                            Ky2 = Ky2 - Ky1 - i + 1
-                            If Ky2 > 0 Then
-                                db_Str_File_Get = Mid$(stBuffer, Ky1 + i, Ky2)
+                            StrLen = StrLen - EqualPos - i + 1
+                            If StrLen > 0 Then
+                                db_Str_File_Get = Mid$(stBuffer, EqualPos + i, StrLen)
                             End If
                             ' The first matching key wins, even if its value is empty.
                             Exit Do

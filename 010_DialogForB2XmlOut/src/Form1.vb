@@ -348,8 +348,8 @@ Public Class Form1
         Dim i, Retu As Integer
         Dim lenStr As Integer
         Dim cstring As String
-        Dim tmp_ As String
-        tmp_ = ""
+        Dim ValueStr As String
+        ValueStr = ""
         If My.Computer.FileSystem.FileExists(FilePath) = False Then
             Get_INI_String_2 = ""
             Exit Function
@@ -383,26 +383,26 @@ Public Class Form1
                         If InStr(cstring, KeyWord) = 1 Then
                             Retu = InStr(cstring, "=")
                             If Retu Then
-                                Dim t_ As Integer = 1
-                                Do While 1 <= (Retu - t_)
-                                    If Mid(cstring, Retu - t_, 1) <> " " Then Exit Do
-                                    t_ = t_ + 1
+                                Dim Offset As Integer = 1
+                                Do While 1 <= (Retu - Offset)
+                                    If Mid(cstring, Retu - Offset, 1) <> " " Then Exit Do
+                                    Offset = Offset + 1
                                 Loop
                                 'ヒットキーワードの確認
-                                If Len(KeyWord) = (Retu - t_) Then
+                                If Len(KeyWord) = (Retu - Offset) Then
                                     lenStr = Len(cstring)
-                                    t_ = 1
-                                    Do While (Retu + t_) <= lenStr
-                                        If Mid(cstring, Retu + t_, 1) <> " " Then Exit Do
-                                        t_ = t_ + 1
+                                    Offset = 1
+                                    Do While (Retu + Offset) <= lenStr
+                                        If Mid(cstring, Retu + Offset, 1) <> " " Then Exit Do
+                                        Offset = Offset + 1
                                     Loop
                                     ' Leading spaces after "=" are skipped, but trailing ones are
                                     ' kept. For "Path = C:\a.tbl", 15 - 6 - 2 + 1 = 8, which is
                                     ' "C:\a.tbl".
-                                    lenStr = lenStr - Retu - t_ + 1
+                                    lenStr = lenStr - Retu - Offset + 1
                                     'ヘンスウ
                                     If lenStr <= 0 Then Exit While
-                                    tmp_ = Mid(cstring, Retu + t_, lenStr)
+                                    ValueStr = Mid(cstring, Retu + Offset, lenStr)
                                     Exit While
                                 End If
                             End If
@@ -413,7 +413,7 @@ Public Class Form1
 
         reader.Close()
 
-        Get_INI_String_2 = tmp_
+        Get_INI_String_2 = ValueStr
 
     End Function
 

@@ -93,8 +93,8 @@ Public Class Form1
     Private Function Get_INI_String_2(ByVal FilePath As String, ByVal KeyWord As String, ByVal CategoryWord As String)
         'KeyWord の値を返す。該当キーワードが見つからない場合は空文字列を返す
         '
-        Dim StringA, ReturnStr, CharX As String
-        Dim SWA, i, j, N, M As Integer
+        Dim LineStr, ReturnStr, CharX As String
+        Dim ScanMode, j, StrLen, EqualPos As Integer
         Dim SR As System.IO.StreamReader
         '
         ReturnStr = ""
@@ -105,24 +105,24 @@ Public Class Form1
             Exit Function
             '●●●●●●●●●●●●●●●●●●●●●●●●●●●●●●●●
         End If
-        SWA = 0
+        ScanMode = 0
         ' Reads with the same code page (932) that WriteSetupFile writes, so non-ASCII values
         ' round-trip.
         SR = New StreamReader(FilePath, System.Text.Encoding.GetEncoding(932))
         Do Until SR.EndOfStream
-            StringA = SR.ReadLine
+            LineStr = SR.ReadLine
             '
-            CharX = Mid(StringA, 1, 1)              'コメントスキップ
+            CharX = Mid(LineStr, 1, 1)              'コメントスキップ
             ' Only the first character is tested, so an indented comment line is not skipped.
             If CharX = ";" Or CharX = "#" Or CharX = "'" Or CharX = "$" Or CharX = "%" Or CharX = "&" Then GoTo nextLoop
             '
-            If InStr(StringA, "[") = 1 Then         'カテゴリースキップ
-                If SWA = 0 Then                     'キーワードスキャンモード中でない場合：まだカテゴリが特定されていない場合
-                    If InStr(StringA, CategoryWord) = 2 Then
+            If InStr(LineStr, "[") = 1 Then         'カテゴリースキップ
+                If ScanMode = 0 Then                'キーワードスキャンモード中でない場合：まだカテゴリが特定されていない場合
+                    If InStr(LineStr, CategoryWord) = 2 Then
                         ' Rejects prefix matches: for "[ImageInfo]", "]" is at 11, 11 - 2 = 9 =
                         ' Len("ImageInfo").
-                        If Len(CategoryWord) = (InStr(StringA, "]") - 2) Then   'カテゴリ名の長さが正しいことの確認
-                            SWA = 1                                             'キーワードスキャンモード
+                        If Len(CategoryWord) = (InStr(LineStr, "]") - 2) Then   'カテゴリ名の長さが正しいことの確認
+                            ScanMode = 1                                        'キーワードスキャンモード
                         End If
                     End If
                     GoTo nextLoop                   '次のループへ
@@ -132,36 +132,36 @@ Public Class Form1
                 End If
             End If
             '
-            If SWA = 1 Then                         'キーワードスキャンモード中
+            If ScanMode = 1 Then                    'キーワードスキャンモード中
                 ' The key must start in column 1.
-                If InStr(StringA, KeyWord) = 1 Then        'キーワードを発見した場合
+                If InStr(LineStr, KeyWord) = 1 Then        'キーワードを発見した場合
                     'キーワードの=が見つからない場合は無視し、次のLoopへ
-                    M = InStr(StringA, "=")
-                    If M <> 0 Then
+                    EqualPos = InStr(LineStr, "=")
+                    If EqualPos <> 0 Then
                         'キーワード左スペースを読み飛ばし
                         j = 1
-                        ' Steps left past spaces before "=". For "Zoom = 10", M = 6 and the loop
-                        ' stops at j = 2, so M - j = 4 = Len("Zoom").
-                        Do Until 1 > (M - j)
-                            If Mid(StringA, M - j, 1) <> " " Then Exit Do
+                        ' Steps left past spaces before "=". For "Zoom = 10", EqualPos = 6 and the
+                        ' loop stops at j = 2, so EqualPos - j = 4 = Len("Zoom").
+                        Do Until 1 > (EqualPos - j)
+                            If Mid(LineStr, EqualPos - j, 1) <> " " Then Exit Do
                             j = j + 1
                         Loop
                         'キーワードの長さが正しいことを確認
-                        If Len(KeyWord) = M - j Then               'キーワードの長さが正しい場合
-                            N = Len(StringA)
+                        If Len(KeyWord) = EqualPos - j Then        'キーワードの長さが正しい場合
+                            StrLen = Len(LineStr)
                             'キーワード右スペースを読み飛ばし
                             j = 1
-                            Do Until (M + j) > N
-                                If Mid(StringA, M + j, 1) <> " " Then Exit Do
+                            Do Until (EqualPos + j) > StrLen
+                                If Mid(LineStr, EqualPos + j, 1) <> " " Then Exit Do
                                 j = j + 1
                             Loop
                             '
-                            N = N - M - j + 1
+                            StrLen = StrLen - EqualPos - j + 1
                             ' "Key=" with nothing after it returns an empty string.
-                            If N <= 0 Then
+                            If StrLen <= 0 Then
                                 Exit Do
                             End If
-                            ReturnStr = Mid(StringA, M + j, N)
+                            ReturnStr = Mid(LineStr, EqualPos + j, StrLen)
                             Exit Do                       '該当ワードが見つかりました。
                         End If
                     End If

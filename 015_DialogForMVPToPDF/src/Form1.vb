@@ -164,11 +164,11 @@ Public Class Form1
         End If
 
         Dim firstChar As String
-        Dim Pos0 As Integer
-        Dim Pos1 As Integer
-        Dim Pos2 As Integer
-        Dim Pos3 As Integer
-        Dim KeydLen As Integer
+        Dim EqualPos As Integer
+        Dim ValueOffset As Integer
+        Dim KeyOffset As Integer
+        Dim LineLen As Integer
+        Dim ValueLen As Integer
         Dim FoundFlg As Integer = 0
 
         Dim InputRec As String
@@ -214,42 +214,42 @@ Public Class Form1
                 ' キーワード検索中
                 If InStr(InputRec, KeyWord) = 1 Then
                     ' キーワード検出
-                    Pos0 = InStr(InputRec, "=")
+                    EqualPos = InStr(InputRec, "=")
                     ' Lines without "=" are skipped.
-                    If Pos0 <> 0 Then
+                    If EqualPos <> 0 Then
 
-                        Pos2 = 1
-                        While 1 <= Pos0 - Pos2
-                            If Mid(InputRec, Pos0 - Pos2, 1) <> " " Then
+                        KeyOffset = 1
+                        While 1 <= EqualPos - KeyOffset
+                            If Mid(InputRec, EqualPos - KeyOffset, 1) <> " " Then
                                 GoTo EXIT_WHILE1
                             End If
-                            Pos2 = Pos2 + 1
+                            KeyOffset = KeyOffset + 1
                         End While
 EXIT_WHILE1:
                         ' Only the spaces before "=" are trimmed, so the key must match in full.
                         ' "StartRecord2=9" fails here even though it starts with "StartRecord".
-                        If Len(KeyWord) = (Pos0 - Pos2) Then
+                        If Len(KeyWord) = (EqualPos - KeyOffset) Then
 
-                            Pos3 = Len(InputRec)
-                            Pos1 = 1
-                            While (Pos0 + Pos1) <= Pos3
-                                If Mid(InputRec, Pos0 + Pos1, 1) <> " " Then
+                            LineLen = Len(InputRec)
+                            ValueOffset = 1
+                            While (EqualPos + ValueOffset) <= LineLen
+                                If Mid(InputRec, EqualPos + ValueOffset, 1) <> " " Then
                                     GoTo EXIT_WHILE2
                                 End If
-                                Pos1 = Pos1 + 1
+                                ValueOffset = ValueOffset + 1
                             End While
 EXIT_WHILE2:
                             ' Value length after the "=" and its leading spaces. For "StartRecord
-                            ' = 5", Pos0=13, Pos1=2 and Pos3=15, so KeydLen=(15-13)-2+1=1 and the
-                            ' value is "5". Trailing spaces are kept.
-                            KeydLen = ((Pos3 - Pos0) - Pos1) + 1 ' キー値の長さ
+                            ' = 5", EqualPos=13, ValueOffset=2 and LineLen=15, so
+                            ' ValueLen=(15-13)-2+1=1 and the value is "5". Trailing spaces are kept.
+                            ValueLen = ((LineLen - EqualPos) - ValueOffset) + 1 ' キー値の長さ
                             ' An empty value such as "UnitRecord=" leaves the result as "".
-                            If KeydLen <= 0 Then
+                            If ValueLen <= 0 Then
                                 Exit While
                             End If
 
                             ' キー値を返す
-                            Get_INI_String_2 = Mid(InputRec, Pos0 + Pos1, KeydLen)
+                            Get_INI_String_2 = Mid(InputRec, EqualPos + ValueOffset, ValueLen)
                             Exit While
                         End If
                     End If
