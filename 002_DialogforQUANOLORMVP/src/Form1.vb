@@ -401,7 +401,7 @@ Public Class Form1
 
     FileWriter.Close()
 
-    ' The exit code is set before exiting because Form1_FormClosed copies it into the process exit
+    ' The exit code is set before exiting because Form1_FormClosing copies it into the process exit
     ' code. "0" means OK.
     G_ExitCode = ConstOK
     Application.Exit()
@@ -417,7 +417,7 @@ Public Class Form1
   End Sub
 
   '（■■■フォームクローズ）
-  Private Sub Form1_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+  Private Sub Form1_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
     ' The string constant is converted to the integer process exit code here.
     System.Environment.ExitCode = G_ExitCode
   End Sub

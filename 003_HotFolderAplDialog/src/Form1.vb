@@ -37,7 +37,7 @@ Public Class Form1
 
         Call GetSetupFromFile()     ' 主要変数等に情報を読み込み
 
-        ' Without KeyPreview, Enter and Esc pressed in a text box would not reach Form1KeyUp.
+        ' Without KeyPreview, Enter and Esc pressed in a text box would not reach Form1KeyDown.
         KeyPreview = True           ' リターン、Esc キーがフォームから選択できるよう必要
     End Sub
     ' 引数(G_FilePath)で受け取った設定ファイルからの情報入力　[FolderInfo]-[InFolder] ..etc.
@@ -132,7 +132,7 @@ Public Class Form1
         ' キャンセルボタンが押された時の共通処理
         Call EndAfterCancel()
     End Sub
-    Private Sub Form1KeyUp(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub Form1KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         ' 1) リターンキーを　OK ボタンを押したことと同じ、
         ' 2) Esc キーで終了を選択されたときの処理
         ' Key-down, because the key-up of an Enter or Esc that closed a browse dialog reaches this form.
@@ -190,9 +190,9 @@ Public Class Form1
     ''' Application.Exit in EndAfterOK and EndAfterCancel leads here. The string code is converted
     ''' implicitly to Integer for Environment.ExitCode.
     ''' </summary>
-    Private Sub Form1Closed(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Form1Closing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' OK ボタン Click 時に設定し、                    「0」
-        ' Error の時もこれを設定する。 -> Form1_Closed時点で「1」
+        ' Error の時もこれを設定する。 -> Form1Closing時点で「1」
         ' この値を Windows に返して呼び出し者に返る。
         Environment.ExitCode = G_ExitCode
     End Sub

@@ -287,7 +287,7 @@ Public Class Form1
         '-------------------------------------
         G_ExitCode = ConstOK
 
-        ' The exit code must be set before this call, because Form1_FormClosed copies it to the
+        ' The exit code must be set before this call, because Form1_FormClosing copies it to the
         ' process.
         Application.Exit()
 
@@ -307,7 +307,7 @@ Public Class Form1
     '***********************************************************************************
     '  フォームが閉じられた時にスクリプトリザルトコードセット
     '***********************************************************************************
-    Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' The string "0" or "1" is converted to an Integer for the process exit code that the
         ' calling script reads.

@@ -1,6 +1,6 @@
 Public Class Form1
 
-    Private Sub FormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub FormShown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         On Error Resume Next
 
         Dim arg() As String

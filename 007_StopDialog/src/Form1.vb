@@ -63,9 +63,9 @@ Public Class Form1
     End Sub
 
     '
-    'Form Closed
+    'Form Closing
     '
-    Private Sub Form1Closed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Form1Closing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         If G_Stop = True Then
             Call CreateStopFile()

@@ -122,7 +122,7 @@ Public Class Form1
     End Sub
 
     'このプロセスが終了するときの処理
-    Private Sub Form1Closed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Form1Closing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' This is the only place the process exit code is set. The string constant is converted to
         ' the integer exit code here.
         System.Environment.ExitCode = G_ExitCode

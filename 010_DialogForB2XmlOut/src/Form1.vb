@@ -45,7 +45,7 @@ Public Class Form1
             GetSetUpFromFile()
         End If
 
-        ' Enter and Escape reach Form1_KeyUp whatever control has focus.
+        ' Enter and Escape reach Form1_KeyDown whatever control has focus.
         KeyPreview = True
 
     End Sub
@@ -182,7 +182,7 @@ Public Class Form1
 
     End Sub
     'フォームクローズ時のExitCodeを設定
-    Private Sub Form1Closed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Form1Closing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The string code is converted to the integer the calling tool receives.
         Environment.ExitCode = G_ExitCode
     End Sub
@@ -258,7 +258,7 @@ Public Class Form1
     End Sub
     'キー押下時
     ' Key-down, because the key-up of an Enter or Escape that closed a file dialog reaches this form.
-    Private Sub Form1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
 
         If e.KeyCode = Keys.Enter Then
             EndAfterOK()

@@ -121,7 +121,7 @@ Public Class Form1
     End Sub
 
 
-    Private Sub Form1Closed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Form1Closing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Application.Exit closes the form, so this runs on every exit path and sets the process
         ' exit code.
         System.Environment.ExitCode = CInt(G_ExitCode)

@@ -57,7 +57,7 @@ Public Class Form1
     ''' </summary>
     ''' <param name="sender">未使用</param>
     ''' <param name="e">未使用</param>
-    Private Sub Form1Closed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Form1Closing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' With no path argument, nothing is written.
         If G_FilePath <> "" Then
