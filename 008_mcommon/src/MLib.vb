@@ -121,9 +121,9 @@ Public Class MLib
         Dim i As Integer
         Dim j As Integer
         Dim Ext As String
-        Dim Dim1() As String
+        Dim ValidExtList() As String
         Dim MsgNG As String
-        Dim Dim2() As String
+        Dim InvalidExtList() As String
 
         ' Empty slots in the path arrays are accepted without checking.
         If FilePath = "" Then
@@ -138,10 +138,10 @@ Public Class MLib
         ValidExt = Get_INI_String_2(IniFilePath, "valid_" & FileType & "_file_extensions", "file_extensions")
         ' When a valid list exists, the invalid list is never consulted.
         If ValidExt <> "" Then
-            Dim1 = Split(ValidExt, ",")
-            UB1 = UBound(Dim1)
+            ValidExtList = Split(ValidExt, ",")
+            UB1 = UBound(ValidExtList)
             For i = 0 To UB1
-                If Ext = Dim1(i) Then
+                If Ext = ValidExtList(i) Then
                     CheckFileExtensionSub1 = "OK"
                     Exit Function
                 End If
@@ -153,10 +153,10 @@ Public Class MLib
 
         InvalidExt = Get_INI_String_2(IniFilePath, "invalid_" & FileType & "_file_extensions", "file_extensions")
         If InvalidExt <> "" Then
-            Dim2 = Split(InvalidExt, ",")
-            UB2 = UBound(Dim2)
+            InvalidExtList = Split(InvalidExt, ",")
+            UB2 = UBound(InvalidExtList)
             For j = 0 To UB2
-                If Ext = Dim2(j) Then
+                If Ext = InvalidExtList(j) Then
                     MsgNG = "●●●エラー●●●" & vbCrLf & vbCrLf & MessageHeader & "で使用できないファイルの拡張子は「" & InvalidExt & "」です。"
                     CheckFileExtensionSub1 = MsgNG
                     Exit Function
