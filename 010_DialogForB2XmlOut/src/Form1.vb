@@ -153,14 +153,10 @@ Public Class Form1
     End Sub
     'セクション用設定ファイルの作成
     Private Sub GetB2SectionListFromFile()
-        Dim strLine As String
-
         '項目を追加してゆく
 
         '読み込み
         Using reader As New System.IO.StreamReader(G_B2SectionListFilePath, System.Text.Encoding.GetEncoding(932))
-
-            strLine = reader.ReadLine()
 
             '１行ずつ読み込む。最後の行まで読み込んだらループを停止する
             ' A second import replaces the list of the first.
@@ -170,9 +166,6 @@ Public Class Form1
             If CBSection.Text = "" Then
                 CBSection.Text = "全て"
             End If
-
-            ' An empty list file has no first line.
-            If strLine IsNot Nothing Then CBSection.Items.Add(strLine)
 
             While reader.EndOfStream = False
                 CBSection.Items.Add(reader.ReadLine())
