@@ -295,7 +295,7 @@ Public Class Form1
 
                             'Revise2
                             ' スペース飛ばし
-                            For k = 1 To eq_pos - 1          'fo space skip '= ' is the biggest.
+                            For k = 1 To eq_pos - 1             'fo space skip '= ' is the biggest.
                                 If Mid(str, eq_pos - k, 1) <> " " Then Exit For
                             Next
                             ' The line is taken only if the key reaches the "=" with nothing but
@@ -307,17 +307,17 @@ Public Class Form1
                                 '   not same with the key word we are focusing at.                        
                             End If
 
-                            For k = 1 To (Len(str) - eq_pos)        ' = 以降の文字数サイズくり返し
+                            For k = 1 To (Len(str) - eq_pos)           ' = 以降の文字数サイズくり返し
                                 If Mid(str, eq_pos + k, 1) <> " " Then Exit For
                                 'Revise 2) => single '-' to '+' is corrected 
                             Next
                             '   Mid(str,mark + k) <- end of the '= ' is the smallest. 
-                            p = Len(str) - eq_pos - k + 1      '取り出す文字列の長さ（文字数）
+                            p = Len(str) - eq_pos - k + 1         '取り出す文字列の長さ（文字数）
 
                             ' An empty or all-space value leaves k one past the end, so p is 0.
                             ' The key then reads as empty, and a later duplicate is not tried.
                             If p <= 0 Then GoTo COMMINOUT     'for safety
-                            SearchStr = Mid(str, eq_pos + k, p)   'Mid 文字列抽出関数
+                            SearchStr = Mid(str, eq_pos + k, p)      'Mid 文字列抽出関数
 
                             ' The first matching key in the section wins, and later duplicates are
                             ' never read.
